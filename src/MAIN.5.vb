@@ -370,7 +370,6 @@ exit_sub:
         Dim dialog As New System.Windows.Forms.SaveFileDialog()
         Dim temp As String
 
-        On Error GoTo exit_sub
         dialog.Filter = "ALL FILES (*.*)|*.*|TEXT FILES (*.IPC)|*.IPC"
         dialog.FilterIndex = 2
 
