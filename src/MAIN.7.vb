@@ -761,4 +761,159 @@ end_process:
 
     End Sub
 
+    ''' <summary>
+    ''' Reads the live status block, selector 48 (&H30), which the write and the read-all never use:
+    ''' the same port check, handshake and model check as READ ALL, then one request. Bytes 0 to 5 are
+    ''' the output currents in tenths of an amp, bytes 6 to 9 the inputs (0 = OFF). MODULESTATUS shows
+    ''' them with their total and square sum. Every exit path goes through end_process.
+    ''' </summary>
+    Private Sub READOUTPUTCURRENTONLYToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles READOUTPUTCURRENTONLYToolStripMenuItem.Click
+
+        Dim byte_in_buffer As Integer
+        Dim read_data(15) As Byte
+        Dim write_data(16) As Byte
+        Dim total As Integer
+        Dim square_sum As Integer
+
+        If SerialPort1.IsOpen Or port_in_use_flag = 1 Then
+            GoTo error_port_in_use
+        End If
+
+        Form2.WindowState = FormWindowState.Normal
+        Form2.Text = "READ"
+        Form2.Label1.Text = "READ IN PROCESS"
+        Form2.Visible = True
+        Form2.ProgressBar1.Value = 0
+
+        SerialPort1.BaudRate = 7200
+        SerialPort1.PortName = "COM1"
+        If COM2ToolStripMenuItem.Checked = True Then
+            SerialPort1.PortName = "COM2"
+        End If
+        SerialPort1.Open()
+        SerialPort1.DiscardInBuffer()
+
+        'send S, dump 1 compare of return msg
+        Timer1.Interval = 2000
+        timer1_flag = 0
+        Timer1.Enabled = True
+        Timer1.Start()
+        Do
+            Timer2.Interval = 100
+            timer2_flag = 0
+            Timer2.Enabled = True
+            SerialPort1.Write("S")
+            Do
+                My.Application.DoEvents()
+            Loop Until timer2_flag = 1
+            My.Application.DoEvents()
+            byte_in_buffer = SerialPort1.BytesToRead
+        Loop Until byte_in_buffer > 0 Or timer1_flag = 1
+
+        Timer2.Enabled = False
+        Timer1.Enabled = False
+
+        If timer1_flag = 1 Then
+            GoTo error_in_A_compare
+        End If
+
+        Timer1.Interval = 500
+        timer1_flag = 0
+        Timer1.Enabled = True
+        Timer1.Start()
+        Do
+            My.Application.DoEvents()
+        Loop Until timer1_flag = 1
+        Timer1.Enabled = False
+
+        SerialPort1.Read(read_data, 0, 16)
+        For i As Integer = 0 To 15
+            If read_data(i) <> Asc("A") Then GoTo error_in_A_compare
+        Next
+
+        ' The model request (240), then the status request (48). Each reply gets up to 1000 ms for
+        ' its first byte and a fixed 500 ms pause for the rest, as in READ ALL.
+        For Each selector As Byte In New Byte() {240, 48}
+            Form2.ProgressBar1.Value = Form2.ProgressBar1.Value + 30
+            SerialPort1.DiscardInBuffer()
+            Timer1.Interval = 1000
+            timer1_flag = 0
+            Timer1.Enabled = True
+            For i As Integer = 0 To 13
+                write_data(i) = 82
+            Next
+            write_data(14) = 0
+            write_data(15) = selector
+            SerialPort1.Write(write_data, 0, 16)
+
+            Do
+                My.Application.DoEvents()
+                byte_in_buffer = SerialPort1.BytesToRead
+            Loop Until byte_in_buffer > 0 Or timer1_flag = 1
+
+            Timer1.Enabled = False
+
+            If timer1_flag = 1 Then
+                GoTo error_in_A_compare
+            End If
+
+            Timer1.Interval = 500
+            timer1_flag = 0
+            Timer1.Enabled = True
+            Timer1.Start()
+            Do
+                My.Application.DoEvents()
+            Loop Until timer1_flag = 1
+            Timer1.Enabled = False
+
+            SerialPort1.Read(read_data, 0, 16)
+
+            If (selector = 240) And Not ((read_data(0) = 9) And (read_data(1) = 3) And (read_data(2) = 4)) Then
+                GoTo error_in_model_compare
+            End If
+        Next
+
+        Form2.ProgressBar1.Value = 100
+
+        ' The currents are shown in amps, as READ ALL shows the minimum currents. The total and the
+        ' square sum are added up in tenths so that they show no rounding error.
+        MODULESTATUS.Label_out1.Text = read_data(0) / 10
+        MODULESTATUS.Label_out2.Text = read_data(1) / 10
+        MODULESTATUS.Label_out3.Text = read_data(2) / 10
+        MODULESTATUS.Label_out4.Text = read_data(3) / 10
+        MODULESTATUS.Label_out5.Text = read_data(4) / 10
+        MODULESTATUS.Label_out6.Text = read_data(5) / 10
+
+        MODULESTATUS.Label_in1.Text = If(read_data(6) = 0, "OFF", "ON")
+        MODULESTATUS.Label_in2.Text = If(read_data(7) = 0, "OFF", "ON")
+        MODULESTATUS.Label_in3.Text = If(read_data(8) = 0, "OFF", "ON")
+        MODULESTATUS.Label_in4.Text = If(read_data(9) = 0, "OFF", "ON")
+
+        For i As Integer = 0 To 5
+            total = total + read_data(i)
+            square_sum = square_sum + CInt(read_data(i)) * read_data(i)
+        Next
+        MODULESTATUS.Label_TOTAL.Text = total / 10
+        MODULESTATUS.Label_sum.Text = square_sum / 100
+
+        MODULESTATUS.Show()
+        GoTo end_process
+
+error_port_in_use:
+        MessageBox.Show("Com port already in use.", " COM Port In Use Error ", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        GoTo end_process
+
+error_in_model_compare:
+        MessageBox.Show("Wrong Device Connected, Verify 00-00934-000 is connected", " Wrong Device Connected ", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        GoTo end_process
+
+error_in_A_compare:
+        MessageBox.Show("Communication Error, check connections", " Communication Error ", MessageBoxButtons.OK, MessageBoxIcon.Error)
+
+end_process:
+        SerialPort1.Close()
+        Form2.Visible = False
+
+    End Sub
+
 End Class

@@ -1,6 +1,7 @@
 /* Stand-in for a real RS-232 port's driver: an LD_PRELOAD library that lets Mono's
  * System.IO.Ports.SerialPort open a pseudo-terminal. A pty has no modem lines and no custom
- * baud divisor, so it answers those ioctls with ENOTTY and Open throws; here they succeed.
+ * baud divisor, so it answers those ioctls (TIOCMGET, TIOCMSET, TIOCMBIS, TIOCMBIC, TIOCGSERIAL,
+ * TIOCSSERIAL) with ENOTTY and Open throws; here they succeed.
  * Build: gcc -shared -fPIC -o serialshim.so serialshim.c -ldl */
 #define _GNU_SOURCE
 #include <dlfcn.h>
@@ -35,6 +36,7 @@ int ioctl(int fd, unsigned long request, ...)
             return 0;
         case TIOCMBIS:
         case TIOCMBIC:
+        case TIOCMSET:
         case TIOCSSERIAL:
             return 0;
         }
