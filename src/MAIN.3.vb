@@ -116,6 +116,52 @@ Partial Public Class MAIN
     Private Sub ABOUTToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ABOUTToolStripMenuItem.Click
     MessageBox.Show("REVISION 1.0", "ABOUT", MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
+
+    ''' <summary>
+    ''' Asks for the printer, then prints the current settings through PrintDocument1.
+    ''' </summary>
+    Private Sub PrintToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintToolStripMenuItem.Click
+        PrintDialog1.Document = PrintDocument1
+        If PrintDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
+            PrintDocument1.Print()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Draws the settings as text, each value as the form shows it: the file, a line per output
+    ''' and per input, the two check boxes and the three customer lines.
+    ''' </summary>
+    Private Sub PrintDocument1_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        Dim page As String
+        Dim pagefont As New Font("Courier New", 10)
+
+        page = "00-00934-000 SEALED MODULE GUI" & vbCrLf
+        If mystring <> "" Then page = page & "FILE: " & mystring & vbCrLf
+        page = page & vbCrLf
+        page = page & "         CHANNEL  MIN CURRENT  MIN CHANNEL  SHUTDOWN CHANNEL" & vbCrLf
+        page = page & "OUTPUT 1 " & ComboBox_out1.Text.PadRight(9) & TextBox_min1.Text.PadRight(13) & ComboBox_min1.Text.PadRight(13) & ComboBox_shutdown1.Text & vbCrLf
+        page = page & "OUTPUT 2 " & ComboBox_out2.Text.PadRight(9) & TextBox_min2.Text.PadRight(13) & ComboBox_min2.Text.PadRight(13) & ComboBox_shutdown2.Text & vbCrLf
+        page = page & "OUTPUT 3 " & ComboBox_out3.Text.PadRight(9) & TextBox_min3.Text.PadRight(13) & ComboBox_min3.Text.PadRight(13) & ComboBox_shutdown3.Text & vbCrLf
+        page = page & "OUTPUT 4 " & ComboBox_out4.Text.PadRight(9) & TextBox_min4.Text.PadRight(13) & ComboBox_min4.Text.PadRight(13) & ComboBox_shutdown4.Text & vbCrLf
+        page = page & "OUTPUT 5 " & ComboBox_out5.Text.PadRight(9) & TextBox_min5.Text.PadRight(13) & ComboBox_min5.Text.PadRight(13) & ComboBox_shutdown5.Text & vbCrLf
+        page = page & "OUTPUT 6 " & ComboBox_out6.Text.PadRight(9) & TextBox_min6.Text.PadRight(13) & ComboBox_min6.Text.PadRight(13) & ComboBox_shutdown6.Text & vbCrLf
+        page = page & vbCrLf
+        page = page & "         CHANNEL  HIGH/LOW" & vbCrLf
+        page = page & "INPUT 1  " & ComboBox_in1.Text.PadRight(9) & ComboBox_in1_hl.Text & vbCrLf
+        page = page & "INPUT 2  " & ComboBox_in2.Text.PadRight(9) & ComboBox_in2_hl.Text & vbCrLf
+        page = page & "INPUT 3  " & ComboBox_in3.Text.PadRight(9) & ComboBox_in3_hl.Text & vbCrLf
+        page = page & "INPUT 4  " & ComboBox_in4.Text.PadRight(9) & ComboBox_in4_hl.Text & vbCrLf
+        page = page & vbCrLf
+        page = page & CheckBox1.Text & ": " & If(CheckBox1.Checked, "CHECKED", "NOT CHECKED") & vbCrLf
+        page = page & CheckBox2.Text & ": " & If(CheckBox2.Checked, "CHECKED", "NOT CHECKED") & vbCrLf
+        page = page & vbCrLf
+        page = page & "CUSTOMER LINE 1: " & TextBox_customer1.Text & vbCrLf
+        page = page & "CUSTOMER LINE 2: " & TextBox_customer2.Text & vbCrLf
+        page = page & "CUSTOMER LINE 3: " & TextBox_customer3.Text & vbCrLf
+
+        e.Graphics.DrawString(page, pagefont, Brushes.Black, e.MarginBounds.Left, e.MarginBounds.Top)
+        pagefont.Dispose()
+    End Sub
 #End Region
 
     ''' <summary>
