@@ -25,7 +25,7 @@ Friend Class Line
 
     Public Sub StartModule(ByVal far As String, ParamArray args As String())
         Start("mono", """" & IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SealedModule.exe") & """ " & far & " " & String.Join(" ", args))
-        Threading.Thread.Sleep(1500)
+        Threading.Thread.Sleep(3000)
     End Sub
 
     Private Sub Start(ByVal file As String, ByVal args As String)
