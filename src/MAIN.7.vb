@@ -5,8 +5,8 @@ Partial Public Class MAIN
 
     ''' <summary>
     ''' Reads the whole stored configuration from the module in one pass: handshake, model check,
-    ''' nine 16-byte data blocks, validation, then the form fields. Every exit path goes through
-    ''' end_process, which closes the port and hides the progress window.
+    ''' nine 16-byte data blocks, validation, then the form fields. Every exit path but the "in use"
+    ''' refusal goes through end_process, which closes the port and hides the progress window.
     ''' </summary>
     Private Sub READALLFROMMODULEToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles READALLFROMMODULEToolStripMenuItem.Click
 
@@ -734,7 +734,7 @@ Partial Public Class MAIN
 error_port_in_use:
         Debug.Print("error4")
         MessageBox.Show("Com port already in use.", " COM Port In Use Error ", MessageBoxButtons.OK, MessageBoxIcon.Error)
-        GoTo end_process
+        Exit Sub
 ' Reached when any checked byte is above &HA0. Fields filled before the failing check keep their
 ' old values because nothing has been assigned yet.
 error_in_DATA_VERIFICATION:
@@ -754,8 +754,8 @@ error_in_A_compare:
         MessageBox.Show("Communication Error, check connections", " Communication Error ", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
 end_process:
-        ' Every path ends here, so the port is closed and the progress window hidden whether the
-        ' read succeeded or not.
+        ' Every path but the "in use" refusal ends here, so the port is closed and the progress
+        ' window hidden whether the read succeeded or not.
         SerialPort1.Close()
         Form2.Visible = False
 
@@ -765,7 +765,8 @@ end_process:
     ''' Reads the live status block, selector 48 (&H30), which the write and the read-all never use:
     ''' the same port check, handshake and model check as READ ALL, then one request. Bytes 0 to 5 are
     ''' the output currents in tenths of an amp, bytes 6 to 9 the inputs (0 = OFF). MODULESTATUS shows
-    ''' them with their total and square sum. Every exit path goes through end_process.
+    ''' them with their total and square sum. Every exit path but the "in use" refusal goes through
+    ''' end_process.
     ''' </summary>
     Private Sub READOUTPUTCURRENTONLYToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles READOUTPUTCURRENTONLYToolStripMenuItem.Click
 
@@ -901,7 +902,7 @@ end_process:
 
 error_port_in_use:
         MessageBox.Show("Com port already in use.", " COM Port In Use Error ", MessageBoxButtons.OK, MessageBoxIcon.Error)
-        GoTo end_process
+        Exit Sub
 
 error_in_model_compare:
         MessageBox.Show("Wrong Device Connected, Verify 00-00934-000 is connected", " Wrong Device Connected ", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -6,6 +6,7 @@ Partial Public Class MAIN
     ''' the three customer lines as six 16-byte halves. Each block is written, read back and
     ''' compared. Any timeout or mismatch stops the transfer, and later blocks are not sent. Every
     ''' GoTo path, success or failure, ends at label 999, which closes SerialPort1 and hides Form2.
+    ''' The "in use" refusal leaves the port and Form2 to the transfer that holds them.
     ''' </summary>
     Private Sub WRITETOMODULEToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WRITETOMODULEToolStripMenuItem.Click
 
@@ -24,7 +25,7 @@ Partial Public Class MAIN
         ' from interleaving bytes with the first.
         If ((SerialPort1.IsOpen = True) Or (port_in_use_flag = 1)) Then
             MessageBox.Show("Com port already in use.", " COM Port In Use Error ", MessageBoxButtons.OK, MessageBoxIcon.Error)
-            GoTo 999
+            Exit Sub
         End If
 
         ' datatowrite needs at least 48 entries. Indices 0 to 15, 16 to 31 and 32 to 47 are each

@@ -44,8 +44,17 @@ Public Class ModuleTests
             Dim written = Fields(m)
             m.WRITETOMODULEToolStripMenuItem.PerformClick()
             SetForm(m, 4, "OTHER")
+            ' Clicks that DoEvents lets through during the read are refused and leave it running.
+            Dim again As New Timer With {.Interval = 100}
+            AddHandler again.Tick, Sub()
+                                       again.Stop()
+                                       m.WRITETOMODULEToolStripMenuItem.PerformClick()
+                                       m.READALLFROMMODULEToolStripMenuItem.PerformClick()
+                                       m.READOUTPUTCURRENTONLYToolStripMenuItem.PerformClick()
+                                   End Sub
+            again.Start()
             m.READALLFROMMODULEToolStripMenuItem.PerformClick()
-            Assert.Empty(user.Seen)
+            Assert.Equal(Enumerable.Repeat("COM Port In Use Error: Com port already in use.", 3), user.Seen)
             written(32) = "CUSTOMER ONE".PadRight(32)
             written(33) = "LINE TWO 3".PadRight(32)
             Assert.Equal(written, Fields(m))
@@ -62,13 +71,6 @@ Public Class ModuleTests
             ' Nothing on the far end.
             m.WRITETOMODULEToolStripMenuItem.PerformClick()
             m.READALLFROMMODULEToolStripMenuItem.PerformClick()
-            ' The port already open: each refusal still ends by closing it.
-            m.SerialPort1.PortName = "COM1"
-            m.SerialPort1.Open()
-            m.WRITETOMODULEToolStripMenuItem.PerformClick()
-            m.SerialPort1.Open()
-            m.READALLFROMMODULEToolStripMenuItem.PerformClick()
-            Assert.False(m.SerialPort1.IsOpen)
             ' A far end that answers every request with 16 "A": the handshake passes, the model is wrong.
             Dim answer As New Threading.Thread(
                 Sub()
@@ -90,8 +92,6 @@ Public Class ModuleTests
             m.READALLFROMMODULEToolStripMenuItem.PerformClick()
             Assert.Equal({"Communication Error: Communication Error, check connections",
                           "Communication Error: Communication Error, check connections",
-                          "COM Port In Use Error: Com port already in use.",
-                          "COM Port In Use Error: Com port already in use.",
                           "Wrong Device Connected: Wrong Device Connected, Verify 00-00934-000 is connected",
                           "Wrong Device Connected: Wrong Device Connected, Verify 00-00934-000 is connected"}, user.Seen)
         End Using
