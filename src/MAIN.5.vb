@@ -45,19 +45,17 @@ Partial Public Class MAIN
         dialog.FilterIndex = 2
 
         If dialog.ShowDialog = Windows.Forms.DialogResult.OK Then
-            mystring = dialog.FileName
-            Me.Text = "00-00934-000 SEALED MODULE GUI    " & mystring
-
-            ' The path and flag are set as soon as a file is chosen, before the model line is
-            ' checked. Save As therefore targets this file even if it is rejected below.
-            saveas_flag = 1
-
-            myStreamReader = System.IO.File.OpenText(mystring)
+            myStreamReader = System.IO.File.OpenText(dialog.FileName)
 
             hold = myStreamReader.ReadLine()
             ' The first line must equal the model number exactly. Otherwise nothing else is read
             ' and only the warning is shown.
             If hold = "00-00934-000" Then
+                ' The path and flag are set only for a file with the model line, so Save As never
+                ' rewrites a rejected file.
+                mystring = dialog.FileName
+                Me.Text = "00-00934-000 SEALED MODULE GUI    " & mystring
+                saveas_flag = 1
 
                 ' The first customer line read further down overwrites this value, unless an error
                 ' ends the load first.

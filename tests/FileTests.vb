@@ -18,11 +18,14 @@ Public Class FileTests
             Assert.Equal("00-00934-000 SEALED MODULE GUI    " & file, m.Text)
             Assert.Equal(2, user.Seen.Count)
 
-            ' Another model's file loads nothing.
-            IO.File.WriteAllText(file, "00-00935-000" & vbCrLf & "40" & vbCrLf)
+            ' Another model's file loads nothing, and SAVE AS leaves it alone.
+            user.Path = IO.Path.Combine(folder, "other.IPC")
+            IO.File.WriteAllText(user.Path, "00-00935-000" & vbCrLf & "40" & vbCrLf)
             m.FILEOPENToolStripMenuItem.PerformClick()
             Assert.Equal("Invalid file: Invalid file: contains wrong model", user.Seen.Last())
             Assert.Equal(saved, ModuleTests.Fields(m))
+            m.FILESAVEASToolStripMenuItem.PerformClick()
+            Assert.Equal({"00-00935-000", "40"}, IO.File.ReadAllLines(user.Path))
         End Using
     End Sub
 
