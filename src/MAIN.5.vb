@@ -356,6 +356,7 @@ Partial Public Class MAIN
         Exit Sub
 
 exit_sub:
+        If Not myStreamReader Is Nothing Then myStreamReader.Close()
 
     End Sub
 
