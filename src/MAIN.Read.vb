@@ -169,12 +169,6 @@ Partial Public Class MAIN
         ' Read after a 500 ms pause, like the handshake reply.
         SerialPort1.Read(read_data, 0, 16)
 
-        Dim compare_934 As String
-        Dim read_string As String
-
-        compare_934 = "934"
-        read_string = Chr(read_data(0)) & Chr(read_data(1)) & Chr(read_data(2))
-
         ' The model test compares raw byte values 9, 3, 4 in the first three bytes, not the
         ' characters "934".
         If (read_data(0) = 9) And (read_data(1) = 3) And (read_data(2) = 4) Then

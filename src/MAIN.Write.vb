@@ -12,7 +12,7 @@ Partial Public Class MAIN
 
         Dim ms As Integer
         Dim c1, c2, c3, c4, c5, c6 As String
-        Dim f1, f2, f_tmep As String
+        Dim f1, f_tmep As String
         ' Dim x(16) gives 17 elements, indexed 0 to 16, but only the first 16 are ever read or
         ' written.
         Dim rs232in(16) As Byte
@@ -318,11 +318,6 @@ WAITUNTILTIMER1:
         Timer1.Enabled = False
         Debug.Print("read FO done")
         SerialPort1.Read(rs232in, 0, 16)
-
-
-        f1 = "934"
-
-        f2 = Chr(rs232in(0)) & Chr(rs232in(1)) & Chr(rs232in(2))
 
         ' Compares raw byte values 9, 3 and 4, not the characters '9', '3' and '4'. A mismatch
         ' goes to error2.
