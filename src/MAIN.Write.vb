@@ -177,9 +177,8 @@ TEMP_FOR3_DONE:
         c6 = f_tmep.Substring(16, 16)
 
 
-        ' WindowState 0 is Normal. Form2 is shown before the port opens and hidden at 999 on every
-        ' path through the labels.
-        Form2.WindowState = 0
+        ' Form2 is shown before the port opens and hidden at 999 on every path through the labels.
+        Form2.WindowState = FormWindowState.Normal
         Form2.Text = "WRITE"
         Form2.Label1.Text = "WRITE IN PROCESS"
         Form2.Visible = True
