@@ -165,16 +165,16 @@ Partial Public Class MAIN
 #End Region
 
     ''' <summary>
-    ''' TEST mirrors CheckBox1, which the tooltip names as the high current choice for Output1. It
-    ''' is 1 when checked and 0 when not. The two tests cover both states, so TEST is always 0 or 1
-    ''' after any change.
+    ''' high_current_flag mirrors CheckBox1, which the tooltip names as the high current choice for
+    ''' Output1. It is 1 when checked and 0 when not. The two tests cover both states, so
+    ''' high_current_flag is always 0 or 1 after any change.
     ''' </summary>
     Private Sub CheckBox1_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox1.CheckedChanged
         If (Me.CheckBox1.Checked = True) Then
-            TEST = 1
+            high_current_flag = 1
         End If
         If (Me.CheckBox1.Checked = False) Then
-            TEST = 0
+            high_current_flag = 0
         End If
     End Sub
 End Class

@@ -102,7 +102,7 @@ Partial Public Class MAIN
     ''' Integer fields start at 0, so 0 is the state before anything sets them.
     ''' </summary>
     Public saveas_flag As Integer              ' save-as flag
-    Public TEST As Integer
+    Public high_current_flag As Integer
 
     Public timer1_flag As Integer
     Public timer2_flag As Integer

@@ -99,12 +99,12 @@ Public Class FieldTests
     End Sub
 
     <Fact>
-    Sub HighCurrentCheckBoxSetsTest()
+    Sub HighCurrentCheckBoxSetsItsFlag()
         Using m As New MAIN()
             m.CheckBox1.Checked = True
-            Assert.Equal(1, m.TEST)
+            Assert.Equal(1, m.high_current_flag)
             m.CheckBox1.Checked = False
-            Assert.Equal(0, m.TEST)
+            Assert.Equal(0, m.high_current_flag)
         End Using
     End Sub
 End Class
