@@ -53,8 +53,8 @@ Partial Public Class MAIN
             If hold = "00-00934-000" Then
                 ' The path and flag are set only for a file with the model line, so Save As never
                 ' rewrites a rejected file.
-                mystring = dialog.FileName
-                Me.Text = "00-00934-000 SEALED MODULE GUI    " & mystring
+                file_path = dialog.FileName
+                Me.Text = "00-00934-000 SEALED MODULE GUI    " & file_path
                 saveas_flag = 1
 
                 ' The first customer line read further down overwrites this value, unless an error
@@ -361,7 +361,7 @@ exit_sub:
     End Sub
 
     ''' <summary>
-    ''' Always asks for a path, then keeps it in mystring and sets saveas_flag. FILESAVEAS can then
+    ''' Always asks for a path, then keeps it in file_path and sets saveas_flag. FILESAVEAS can then
     ''' rewrite the same file without a dialog.
     ''' </summary>
     Public Sub FILESAVEToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FILESAVEToolStripMenuItem.Click
@@ -373,13 +373,13 @@ exit_sub:
         dialog.FilterIndex = 2
 
         If dialog.ShowDialog = Windows.Forms.DialogResult.OK Then
-            mystring = dialog.FileName
+            file_path = dialog.FileName
             ' The title shows the file the next Save As will write to.
-            Me.Text = "00-00934-000 SEALED MODULE GUI    " & mystring
+            Me.Text = "00-00934-000 SEALED MODULE GUI    " & file_path
             saveas_flag = 1
 
             ' StreamWriter with a path creates the file or overwrites an existing one.
-            Dim myStreamWriter As New System.IO.StreamWriter(mystring)
+            Dim myStreamWriter As New System.IO.StreamWriter(file_path)
             Try
 
                 ' FILEOPEN compares the first line against this string, so both must stay
@@ -509,7 +509,7 @@ exit_sub:
 
             ' This handler has no On Error, so a failure to open or write the file raises an
             ' exception instead of ending silently.
-            Dim myStreamWriter As New System.IO.StreamWriter(mystring)
+            Dim myStreamWriter As New System.IO.StreamWriter(file_path)
             Try
 
                 temp = "00-00934-000"

@@ -136,7 +136,7 @@ Partial Public Class MAIN
         Dim pagefont As New Font("Courier New", 10)
 
         page = "00-00934-000 SEALED MODULE GUI" & vbCrLf
-        If mystring <> "" Then page = page & "FILE: " & mystring & vbCrLf
+        If file_path <> "" Then page = page & "FILE: " & file_path & vbCrLf
         page = page & vbCrLf
         page = page & "         CHANNEL  MIN CURRENT  MIN CHANNEL  SHUTDOWN CHANNEL" & vbCrLf
         page = page & "OUTPUT 1 " & ComboBox_out1.Text.PadRight(9) & TextBox_min1.Text.PadRight(13) & ComboBox_min1.Text.PadRight(13) & ComboBox_shutdown1.Text & vbCrLf

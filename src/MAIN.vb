@@ -97,7 +97,7 @@ Partial Public Class MAIN
     ''' <summary>
     ''' This starts as Nothing rather than an empty string until something assigns it.
     ''' </summary>
-    Public mystring As String
+    Public file_path As String
     ''' <summary>
     ''' Integer fields start at 0, so 0 is the state before anything sets them.
     ''' </summary>
