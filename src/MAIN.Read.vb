@@ -48,7 +48,7 @@ Partial Public Class MAIN
         Timer1.Start()
         ' Counts how many "S" bytes were sent before the module answered. With 100 ms per send and
         ' a 2 s limit, this is roughly 20 at most.
-        Dim x As Integer = 0
+        Dim fastcounter As Integer = 0
         ' Sends "S" every 100 ms until any byte arrives or Timer1's 2 s window ends, whichever
         ' comes first.
         Do
@@ -62,14 +62,14 @@ Partial Public Class MAIN
                 My.Application.DoEvents()
             Loop Until timer2_flag = 1
             My.Application.DoEvents()
-            x += 1
+            fastcounter += 1
             byte_in_buffer = SerialPort1.BytesToRead
         Loop Until byte_in_buffer > 0 Or timer1_flag = 1
 
         Timer2.Enabled = False
         Timer1.Enabled = False
 
-        Debug.Print(x)
+        Debug.Print(fastcounter)
 
 
         ' No answer within 2 s is reported as a communication error.

@@ -12,7 +12,7 @@ Partial Public Class MAIN
 
         Dim ms As Integer
         Dim c1, c2, c3, c4, c5, c6 As String
-        Dim f1, f_tmep As String
+        Dim A_compare, tempstr As String
         ' Dim x(16) gives 17 elements, indexed 0 to 16, but only the first 16 are ever read or
         ' written.
         Dim rs232in(16) As Byte
@@ -104,7 +104,7 @@ Partial Public Class MAIN
 
         ' Each customer line becomes exactly 32 characters, split into two 16-character halves.
         ms = Len(TextBox_customer1.Text)
-        f_tmep = TextBox_customer1.Text
+        tempstr = TextBox_customer1.Text
       
             ' An empty box is replaced by one space, and the change shows on screen too. This
             ' guarantees the padding loop starts from at least one character.
@@ -118,10 +118,10 @@ Partial Public Class MAIN
             ' characters skips this block and keeps the value read above; characters past position
             ' 32 are dropped by the Substring calls.
             If (ms < 32) Then
-                f_tmep = TextBox_customer1.Text
+                tempstr = TextBox_customer1.Text
 TEMP_FOR1:
-                f_tmep = f_tmep & " "
-                ms = Len(f_tmep)
+                tempstr = tempstr & " "
+                ms = Len(tempstr)
                 ' The loop ends on equality, which is reliable because ms starts below 32 and
                 ' grows by exactly one each pass.
                 If (ms = 32) Then GoTo TEMP_FOR1_DONE
@@ -129,11 +129,11 @@ TEMP_FOR1:
 TEMP_FOR1_DONE:
             End If
         
-        c1 = f_tmep.Substring(0, 16)
-        c2 = f_tmep.Substring(16, 16)
+        c1 = tempstr.Substring(0, 16)
+        c2 = tempstr.Substring(16, 16)
 
         ms = Len(TextBox_customer2.Text)
-        f_tmep = TextBox_customer2.Text
+        tempstr = TextBox_customer2.Text
 
         If (ms = 0) Then
             TextBox_customer2.Text = " "
@@ -141,10 +141,10 @@ TEMP_FOR1_DONE:
         End If
 
         If (ms < 32) Then
-            f_tmep = TextBox_customer2.Text
+            tempstr = TextBox_customer2.Text
 TEMP_FOR2:
-            f_tmep = f_tmep & " "
-            ms = Len(f_tmep)
+            tempstr = tempstr & " "
+            ms = Len(tempstr)
             If (ms = 32) Then GoTo TEMP_FOR2_DONE
             GoTo TEMP_FOR2
 TEMP_FOR2_DONE:
@@ -152,11 +152,11 @@ TEMP_FOR2_DONE:
         End If
 
 
-        c3 = f_tmep.Substring(0, 16)
-        c4 = f_tmep.Substring(16, 16)
+        c3 = tempstr.Substring(0, 16)
+        c4 = tempstr.Substring(16, 16)
 
         ms = Len(TextBox_customer3.Text)
-        f_tmep = TextBox_customer3.Text
+        tempstr = TextBox_customer3.Text
 
         If (ms = 0) Then
             TextBox_customer3.Text = " "
@@ -164,17 +164,17 @@ TEMP_FOR2_DONE:
         End If
 
         If (ms < 32) Then
-            f_tmep = TextBox_customer3.Text
+            tempstr = TextBox_customer3.Text
 TEMP_FOR3:
-            f_tmep = f_tmep & " "
-            ms = Len(f_tmep)
+            tempstr = tempstr & " "
+            ms = Len(tempstr)
             If (ms = 32) Then GoTo TEMP_FOR3_DONE
             GoTo TEMP_FOR3
 TEMP_FOR3_DONE:
         End If
 
-        c5 = f_tmep.Substring(0, 16)
-        c6 = f_tmep.Substring(16, 16)
+        c5 = tempstr.Substring(0, 16)
+        c6 = tempstr.Substring(16, 16)
 
 
         ' Form2 is shown before the port opens and hidden at 999 on every path through the labels.
@@ -254,11 +254,11 @@ WAITUNTILTIMER1_3:
 
         SerialPort1.Read(rs232in, 0, 16)
 
-        f1 = "A"
+        A_compare = "A"
 
         ' The handshake passes only if all 16 bytes are 'A'. A short reply leaves earlier contents
         ' in rs232in and fails this test.
-        If (Chr(rs232in(0)) = f1) And ((Chr(rs232in(1)) = f1)) And ((Chr(rs232in(2)) = f1)) And ((Chr(rs232in(3)) = f1)) And ((Chr(rs232in(4)) = f1)) And ((Chr(rs232in(5)) = f1)) And ((Chr(rs232in(6)) = f1)) And ((Chr(rs232in(7)) = f1)) And ((Chr(rs232in(8)) = f1)) And ((Chr(rs232in(9)) = f1)) And ((Chr(rs232in(10)) = f1)) And ((Chr(rs232in(11)) = f1)) And ((Chr(rs232in(12)) = f1)) And ((Chr(rs232in(13)) = f1)) And ((Chr(rs232in(14)) = f1)) And ((Chr(rs232in(15)) = f1)) Then
+        If (Chr(rs232in(0)) = A_compare) And ((Chr(rs232in(1)) = A_compare)) And ((Chr(rs232in(2)) = A_compare)) And ((Chr(rs232in(3)) = A_compare)) And ((Chr(rs232in(4)) = A_compare)) And ((Chr(rs232in(5)) = A_compare)) And ((Chr(rs232in(6)) = A_compare)) And ((Chr(rs232in(7)) = A_compare)) And ((Chr(rs232in(8)) = A_compare)) And ((Chr(rs232in(9)) = A_compare)) And ((Chr(rs232in(10)) = A_compare)) And ((Chr(rs232in(11)) = A_compare)) And ((Chr(rs232in(12)) = A_compare)) And ((Chr(rs232in(13)) = A_compare)) And ((Chr(rs232in(14)) = A_compare)) And ((Chr(rs232in(15)) = A_compare)) Then
         Else
             GoTo error2_0
         End If
@@ -748,10 +748,10 @@ WAITUNTILTIMER1_d0:
         SerialPort1.Read(rs232in, 0, 16)
         ' Rebuilds the 16 echoed bytes as text to compare with c1. The trailing pad spaces must
         ' come back as well.
-        f_tmep = Chr(rs232in(0)) & Chr(rs232in(1)) & Chr(rs232in(2)) & Chr(rs232in(3)) & Chr(rs232in(4)) & Chr(rs232in(5)) & Chr(rs232in(6)) & Chr(rs232in(7)) & Chr(rs232in(8)) & Chr(rs232in(9)) & Chr(rs232in(10)) & Chr(rs232in(11)) & Chr(rs232in(12)) & Chr(rs232in(13)) & Chr(rs232in(14)) & Chr(rs232in(15))
+        tempstr = Chr(rs232in(0)) & Chr(rs232in(1)) & Chr(rs232in(2)) & Chr(rs232in(3)) & Chr(rs232in(4)) & Chr(rs232in(5)) & Chr(rs232in(6)) & Chr(rs232in(7)) & Chr(rs232in(8)) & Chr(rs232in(9)) & Chr(rs232in(10)) & Chr(rs232in(11)) & Chr(rs232in(12)) & Chr(rs232in(13)) & Chr(rs232in(14)) & Chr(rs232in(15))
 
 
-        If (f_tmep = c1) Then
+        If (tempstr = c1) Then
 
         Else
             GoTo error3
@@ -853,9 +853,9 @@ WAITUNTILTIMER1_e0:
 
         Timer1.Enabled = False
         SerialPort1.Read(rs232in, 0, 16)
-        f_tmep = Chr(rs232in(0)) & Chr(rs232in(1)) & Chr(rs232in(2)) & Chr(rs232in(3)) & Chr(rs232in(4)) & Chr(rs232in(5)) & Chr(rs232in(6)) & Chr(rs232in(7)) & Chr(rs232in(8)) & Chr(rs232in(9)) & Chr(rs232in(10)) & Chr(rs232in(11)) & Chr(rs232in(12)) & Chr(rs232in(13)) & Chr(rs232in(14)) & Chr(rs232in(15))
+        tempstr = Chr(rs232in(0)) & Chr(rs232in(1)) & Chr(rs232in(2)) & Chr(rs232in(3)) & Chr(rs232in(4)) & Chr(rs232in(5)) & Chr(rs232in(6)) & Chr(rs232in(7)) & Chr(rs232in(8)) & Chr(rs232in(9)) & Chr(rs232in(10)) & Chr(rs232in(11)) & Chr(rs232in(12)) & Chr(rs232in(13)) & Chr(rs232in(14)) & Chr(rs232in(15))
 
-        If (f_tmep = c2) Then
+        If (tempstr = c2) Then
 
         Else
             GoTo error3
@@ -958,10 +958,10 @@ WAITUNTILTIMER1_f0:
         Timer1.Enabled = False
 
         SerialPort1.Read(rs232in, 0, 16)
-        f_tmep = Chr(rs232in(0)) & Chr(rs232in(1)) & Chr(rs232in(2)) & Chr(rs232in(3)) & Chr(rs232in(4)) & Chr(rs232in(5)) & Chr(rs232in(6)) & Chr(rs232in(7)) & Chr(rs232in(8)) & Chr(rs232in(9)) & Chr(rs232in(10)) & Chr(rs232in(11)) & Chr(rs232in(12)) & Chr(rs232in(13)) & Chr(rs232in(14)) & Chr(rs232in(15))
+        tempstr = Chr(rs232in(0)) & Chr(rs232in(1)) & Chr(rs232in(2)) & Chr(rs232in(3)) & Chr(rs232in(4)) & Chr(rs232in(5)) & Chr(rs232in(6)) & Chr(rs232in(7)) & Chr(rs232in(8)) & Chr(rs232in(9)) & Chr(rs232in(10)) & Chr(rs232in(11)) & Chr(rs232in(12)) & Chr(rs232in(13)) & Chr(rs232in(14)) & Chr(rs232in(15))
 
 
-        If (f_tmep = c3) Then
+        If (tempstr = c3) Then
 
         Else
             GoTo error3
@@ -1063,9 +1063,9 @@ WAITUNTILTIMER1_g0:
 
         Timer1.Enabled = False
         SerialPort1.Read(rs232in, 0, 16)
-        f_tmep = Chr(rs232in(0)) & Chr(rs232in(1)) & Chr(rs232in(2)) & Chr(rs232in(3)) & Chr(rs232in(4)) & Chr(rs232in(5)) & Chr(rs232in(6)) & Chr(rs232in(7)) & Chr(rs232in(8)) & Chr(rs232in(9)) & Chr(rs232in(10)) & Chr(rs232in(11)) & Chr(rs232in(12)) & Chr(rs232in(13)) & Chr(rs232in(14)) & Chr(rs232in(15))
+        tempstr = Chr(rs232in(0)) & Chr(rs232in(1)) & Chr(rs232in(2)) & Chr(rs232in(3)) & Chr(rs232in(4)) & Chr(rs232in(5)) & Chr(rs232in(6)) & Chr(rs232in(7)) & Chr(rs232in(8)) & Chr(rs232in(9)) & Chr(rs232in(10)) & Chr(rs232in(11)) & Chr(rs232in(12)) & Chr(rs232in(13)) & Chr(rs232in(14)) & Chr(rs232in(15))
 
-        If (f_tmep = c4) Then
+        If (tempstr = c4) Then
 
         Else
             GoTo error3
@@ -1168,9 +1168,9 @@ WAITUNTILTIMER1_h0:
         Timer1.Enabled = False
         SerialPort1.Read(rs232in, 0, 16)
 
-        f_tmep = Chr(rs232in(0)) & Chr(rs232in(1)) & Chr(rs232in(2)) & Chr(rs232in(3)) & Chr(rs232in(4)) & Chr(rs232in(5)) & Chr(rs232in(6)) & Chr(rs232in(7)) & Chr(rs232in(8)) & Chr(rs232in(9)) & Chr(rs232in(10)) & Chr(rs232in(11)) & Chr(rs232in(12)) & Chr(rs232in(13)) & Chr(rs232in(14)) & Chr(rs232in(15))
+        tempstr = Chr(rs232in(0)) & Chr(rs232in(1)) & Chr(rs232in(2)) & Chr(rs232in(3)) & Chr(rs232in(4)) & Chr(rs232in(5)) & Chr(rs232in(6)) & Chr(rs232in(7)) & Chr(rs232in(8)) & Chr(rs232in(9)) & Chr(rs232in(10)) & Chr(rs232in(11)) & Chr(rs232in(12)) & Chr(rs232in(13)) & Chr(rs232in(14)) & Chr(rs232in(15))
 
-        If (f_tmep = c5) Then
+        If (tempstr = c5) Then
 
         Else
             GoTo error3
@@ -1273,10 +1273,10 @@ WAITUNTILTIMER1_i0:
         Timer1.Enabled = False
 
         SerialPort1.Read(rs232in, 0, 16)
-        f_tmep = Chr(rs232in(0)) & Chr(rs232in(1)) & Chr(rs232in(2)) & Chr(rs232in(3)) & Chr(rs232in(4)) & Chr(rs232in(5)) & Chr(rs232in(6)) & Chr(rs232in(7)) & Chr(rs232in(8)) & Chr(rs232in(9)) & Chr(rs232in(10)) & Chr(rs232in(11)) & Chr(rs232in(12)) & Chr(rs232in(13)) & Chr(rs232in(14)) & Chr(rs232in(15))
+        tempstr = Chr(rs232in(0)) & Chr(rs232in(1)) & Chr(rs232in(2)) & Chr(rs232in(3)) & Chr(rs232in(4)) & Chr(rs232in(5)) & Chr(rs232in(6)) & Chr(rs232in(7)) & Chr(rs232in(8)) & Chr(rs232in(9)) & Chr(rs232in(10)) & Chr(rs232in(11)) & Chr(rs232in(12)) & Chr(rs232in(13)) & Chr(rs232in(14)) & Chr(rs232in(15))
 
 
-        If (f_tmep = c6) Then
+        If (tempstr = c6) Then
 
         Else
             GoTo error3
